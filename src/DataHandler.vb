@@ -1,0 +1,184 @@
+Imports System.Data
+Imports System.Data.OleDb
+
+''' <summary>
+''' Shared settings and the last reader and connection used. The helpers build their own connections
+''' from strConnection, so RefreshStrConn must run after any conn* field changes.
+''' </summary>
+Module DataHandler
+    Public connDataSource As String = ""
+    Public connID As String = ""
+    Public connPassword As String = ""
+    Public connCatelog As String = ""
+    Public strConnection As String = ""
+    Public DR As OleDbDataReader
+    Public con As OleDbConnection
+    Public myAdapter As OleDbDataAdapter
+
+    '/////////////////////
+    'Refresh String Connection
+    '/////////////////////////
+
+    Public Sub RefreshStrConn()
+        ' Current Language=British makes SQL Server read date literals as day/month/year, which
+        ' matches the dd/MM/yyyy text from StdDate.
+        strConnection = "Provider=SQLOLEDB;Data Source=" + connDataSource + ";Persist Security Info=True;Password=" + connPassword + ";User ID=" + connID + ";Initial Catalog=" + connCatelog + ";Current Language=British"
+    End Sub
+
+    '/////////////////////
+    'With Reader (Get Data From Table) Not Use Need Close Reader
+    '/////////////////////////
+
+    Public Function GetDataReader(ByVal strSQL As String) As OleDbDataReader
+        '/*** set all return row data into reader
+        Dim olecmd As New OleDbCommand
+        With olecmd
+            ' CloseConnection ties this connection to the reader, so it stays open until the
+            ' caller closes the returned reader.
+            .Connection = New OleDbConnection(strConnection)
+            '//// open database
+            .Connection.Open()
+            '//// set sql command
+            .CommandText = strSQL
+            '/// execute sql (can use both execute and readed)
+            DR = .ExecuteReader(CommandBehavior.CloseConnection)
+        End With
+        ' The reader is also kept in the shared DR, and the next call here or in ExecuteSQL
+        ' replaces it.
+        Return DR
+    End Function
+
+    '/////////////////////
+    'Get DataSet
+
+    '/////////////////////////
+
+    Public Function GetDataSet(ByVal strSQL As String) As DataSet
+        ' Any error is caught and the function returns Nothing, so callers must check for Nothing.
+        Try
+            'Connect Server
+            Dim myAdapter As New OleDbDataAdapter(strSQL, strConnection)
+            Dim myData As New DataSet()
+            myAdapter.Fill(myData)
+            Return myData
+        Catch ex As Exception
+        End Try
+    End Function
+
+    '/////////////////////
+    'Get DataTable
+
+    '/////////////////////////
+
+    Public Function GetDataTable(ByVal strSQL As String) As DataTable
+        Dim myTable As DataTable = Nothing
+        Try
+            'Connect Server
+            Dim myAdapter As New OleDbDataAdapter(strSQL, strConnection)
+            myTable = New DataTable()
+            myAdapter.Fill(myTable)
+        Catch ex As Exception
+        End Try
+        ' This is Nothing if creating the table failed. If Fill failed, it is the table with
+        ' whatever rows were loaded, which may be none.
+        Return myTable
+    End Function
+
+    '/////////////////////
+    'With output paramete (Insert,update,delete,nonexecutequery)
+
+    '/////////////////////////
+
+    Public Sub ExecuteSQL(ByVal strSQL As String, Optional ByRef strNewId As String = "")
+        Dim Olecmd As New OleDbCommand
+
+
+        '//// open connection
+        con = New OleDbConnection(strConnection)
+        '//// init read data into reader
+        Olecmd = New OleDbCommand("", con)
+        Olecmd.Connection = con
+        '//// close database if opened
+        con.Close()
+        '//// open database
+        con.Open()
+        '//// set sql command
+        Olecmd.CommandText = strSQL
+        '//// execute sql (can use both execute and readed)
+        Olecmd.ExecuteNonQuery()
+        '//// read new id
+        With Olecmd
+            ' This runs on the same open connection right after the statement so @@IDENTITY sees
+            ' that session's last identity value. If there is none, the value is NULL and strNewId
+            ' becomes "".
+            .CommandText = "SELECT @@IDENTITY AS NewID"
+            ' CloseConnection closes con once this reader is closed. DR is dropped without Close,
+            ' so the con.Close below is what ends the connection.
+            DR = .ExecuteReader(CommandBehavior.CloseConnection)
+            If DR.Read() Then         '  // if have data
+                strNewId = DR("NewId") & ""
+            End If
+            DR = Nothing
+        End With
+        '//// close database
+        con.Close()
+
+    End Sub
+
+    '//////////
+    'Execute Scalar
+
+    '////////////////////
+    Public Function ExecuteScalar(ByVal strSQL As String)
+
+        Dim Olecmd As New OleDbCommand
+        Dim RtnValue As Object
+        Try
+            With Olecmd
+                .Connection = New OleDbConnection(strConnection)
+                .Connection.Open()
+                .CommandText = strSQL
+                ' This is the first column of the first row: Nothing when there are no rows, and
+                ' DBNull.Value when that value is NULL.
+                RtnValue = .ExecuteScalar
+                .Connection.Close()
+            End With
+        Catch ex As Exception
+            Throw
+        End Try
+
+        Return RtnValue
+
+    End Function
+
+    '/////////////////////
+    'Open Connection to DB Server
+    '/////////////////////////
+
+    Public Sub OpenConn()
+        Try
+            con = Nothing
+            con = New OleDbConnection()
+            ' This replaces the shared con. On failure the user sees a message box and con remains
+            ' an unopened connection.
+            con = New OleDbConnection(strConnection)
+            con.Open()
+        Catch ex As Exception
+            MsgBox("Connect to DB error", MsgBoxStyle.Exclamation, "Error")
+        End Try
+    End Sub
+
+    '/////////////////////
+    'Close Connection to DB Server
+    '/////////////////////////
+    Public Sub CloseConn()
+        Try
+            con.Close()
+            con = Nothing
+        Catch ex As Exception
+            MsgBox(ex, MsgBoxStyle.Exclamation, "Error")
+        End Try
+    End Sub
+
+
+End Module
