@@ -29,7 +29,7 @@ Module DataHandler
     'With Reader (Get Data From Table) Not Use Need Close Reader
     '/////////////////////////
 
-    Public Function GetDataReader(ByVal strSQL As String) As OleDbDataReader
+    Public Function GetDataReader(ByVal strSQL As String, ByVal ParamArray Values() As Object) As OleDbDataReader
         '/*** set all return row data into reader
         Dim olecmd As New OleDbCommand
         With olecmd
@@ -40,6 +40,7 @@ Module DataHandler
             .Connection.Open()
             '//// set sql command
             .CommandText = strSQL
+            AddParameters(olecmd, Values)
             '/// execute sql (can use both execute and readed)
             DR = .ExecuteReader(CommandBehavior.CloseConnection)
         End With
@@ -70,11 +71,12 @@ Module DataHandler
 
     '/////////////////////////
 
-    Public Function GetDataTable(ByVal strSQL As String) As DataTable
+    Public Function GetDataTable(ByVal strSQL As String, ByVal ParamArray Values() As Object) As DataTable
         Dim myTable As DataTable = Nothing
         Try
             'Connect Server
             Dim myAdapter As New OleDbDataAdapter(strSQL, strConnection)
+            AddParameters(myAdapter.SelectCommand, Values)
             myTable = New DataTable()
             myAdapter.Fill(myTable)
         Catch ex As Exception
@@ -89,7 +91,7 @@ Module DataHandler
 
     '/////////////////////////
 
-    Public Sub ExecuteSQL(ByVal strSQL As String, Optional ByRef strNewId As String = "")
+    Public Sub ExecuteSQL(ByVal strSQL As String, ByRef strNewId As String, ByVal ParamArray Values() As Object)
         Dim Olecmd As New OleDbCommand
 
 
@@ -104,6 +106,7 @@ Module DataHandler
         con.Open()
         '//// set sql command
         Olecmd.CommandText = strSQL
+        AddParameters(Olecmd, Values)
         '//// execute sql (can use both execute and readed)
         Olecmd.ExecuteNonQuery()
         '//// read new id
@@ -112,6 +115,7 @@ Module DataHandler
             ' that session's last identity value. If there is none, the value is NULL and strNewId
             ' becomes "".
             .CommandText = "SELECT @@IDENTITY AS NewID"
+            .Parameters.Clear()
             ' CloseConnection closes con once this reader is closed. DR is dropped without Close,
             ' so the con.Close below is what ends the connection.
             DR = .ExecuteReader(CommandBehavior.CloseConnection)
@@ -123,6 +127,15 @@ Module DataHandler
         '//// close database
         con.Close()
 
+    End Sub
+
+    '/////////////////////
+    'Bind values to the ? placeholders, in order
+    '/////////////////////////
+    Private Sub AddParameters(ByVal Olecmd As OleDbCommand, ByVal Values() As Object)
+        For Each Value As Object In Values
+            Olecmd.Parameters.AddWithValue("?", Value)
+        Next
     End Sub
 
     '//////////

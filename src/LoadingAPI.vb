@@ -14,6 +14,12 @@ Module LoadingAPI
     Public ScreenX As Integer
     Public ScreenY As Integer
 
+    Public Sub Main()
+        Application.EnableVisualStyles()
+        GetConnValue()
+        If New frmLogin().ShowDialog() = DialogResult.OK Then Application.Run(New MDI)
+    End Sub
+
     Public Sub GetDefaultSettings()
 
     End Sub

@@ -150,7 +150,7 @@ Public Class cStockMaster
             If StockImage <> "" Then
                 da = New System.IO.FileStream(StockImage, System.IO.FileMode.Open, System.IO.FileAccess.Read)
                 dr = New System.IO.BinaryReader(da)
-                ReDim fildat(da.Length)
+                ReDim fildat(da.Length - 1)
                 dr.Read(fildat, 0, da.Length)
                 lngFLen = CInt(da.Length)
                 da.Close()
@@ -216,7 +216,7 @@ Public Class cStockMaster
             Try
                 da = New System.IO.FileStream(StockImage, System.IO.FileMode.Open, System.IO.FileAccess.Read)
                 dr = New System.IO.BinaryReader(da)
-                ReDim fildat(da.Length)
+                ReDim fildat(da.Length - 1)
                 dr.Read(fildat, 0, da.Length)
                 lngFLen = CInt(da.Length)
                 da.Close()

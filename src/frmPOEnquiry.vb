@@ -102,7 +102,7 @@ Public Class frmPOEnquiry
         Dim lfrmSearch As New frmStockMasterSearch
 
         With lfrmSearch
-            .StockMaster()
+            .POHeader()
             .ShowDialog()
 
             ' If the search form reports no search, the grid keeps its current rows.

@@ -1,0 +1,111 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmReportPurchase
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.Label1 = New System.Windows.Forms.Label
+        Me.DateFrom = New System.Windows.Forms.DateTimePicker
+        Me.Label2 = New System.Windows.Forms.Label
+        Me.DateTo = New System.Windows.Forms.DateTimePicker
+        Me.btnPreview = New System.Windows.Forms.Button
+        Me.DGV = New System.Windows.Forms.DataGridView
+        Me.btnExit = New System.Windows.Forms.Button
+        Me.SuspendLayout()
+        '
+        'Label1
+        '
+        Me.Label1.AutoSize = True
+        Me.Label1.Location = New System.Drawing.Point(8, 11)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Text = "From"
+        '
+        'DateFrom
+        '
+        Me.DateFrom.Location = New System.Drawing.Point(50, 8)
+        Me.DateFrom.Name = "DateFrom"
+        Me.DateFrom.Size = New System.Drawing.Size(110, 21)
+        Me.DateFrom.Format = System.Windows.Forms.DateTimePickerFormat.Custom
+        Me.DateFrom.CustomFormat = "dd/MM/yyyy"
+        '
+        'Label2
+        '
+        Me.Label2.AutoSize = True
+        Me.Label2.Location = New System.Drawing.Point(170, 11)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Text = "To"
+        '
+        'DateTo
+        '
+        Me.DateTo.Location = New System.Drawing.Point(195, 8)
+        Me.DateTo.Name = "DateTo"
+        Me.DateTo.Size = New System.Drawing.Size(110, 21)
+        Me.DateTo.Format = System.Windows.Forms.DateTimePickerFormat.Custom
+        Me.DateTo.CustomFormat = "dd/MM/yyyy"
+        '
+        'btnPreview
+        '
+        Me.btnPreview.Location = New System.Drawing.Point(315, 7)
+        Me.btnPreview.Name = "btnPreview"
+        Me.btnPreview.Size = New System.Drawing.Size(75, 23)
+        Me.btnPreview.Text = "&Preview"
+        '
+        'DGV
+        '
+        Me.DGV.Location = New System.Drawing.Point(8, 38)
+        Me.DGV.Name = "DGV"
+        Me.DGV.Size = New System.Drawing.Size(784, 345)
+        '
+        'btnExit
+        '
+        Me.btnExit.Location = New System.Drawing.Point(717, 390)
+        Me.btnExit.Name = "btnExit"
+        Me.btnExit.Size = New System.Drawing.Size(75, 23)
+        Me.btnExit.Text = "E&xit"
+        '
+        'frmReportPurchase
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(800, 420)
+        Me.Controls.Add(Me.Label1)
+        Me.Controls.Add(Me.DateFrom)
+        Me.Controls.Add(Me.Label2)
+        Me.Controls.Add(Me.DateTo)
+        Me.Controls.Add(Me.btnPreview)
+        Me.Controls.Add(Me.DGV)
+        Me.Controls.Add(Me.btnExit)
+        Me.Font = New System.Drawing.Font("Tahoma", 8.25!)
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedToolWindow
+        Me.KeyPreview = True
+        Me.Name = "frmReportPurchase"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "Purchase Reports"
+        Me.CancelButton = Me.btnExit
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents DateFrom As System.Windows.Forms.DateTimePicker
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents DateTo As System.Windows.Forms.DateTimePicker
+    Friend WithEvents btnPreview As System.Windows.Forms.Button
+    Friend WithEvents DGV As System.Windows.Forms.DataGridView
+    Friend WithEvents btnExit As System.Windows.Forms.Button
+End Class
