@@ -1,0 +1,93 @@
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' A fresh catalog in a temporary folder for each test class, the first user logged in, and a
+''' timer that drives the program's dialogs: it answers each frmAlert with OK (or its one button),
+''' noting its text in Alerts, and runs the queued steps on the dialogs that the program opens.
+''' </summary>
+Public Class Catalog
+    Public ReadOnly Folder As String = IO.Path.Combine(IO.Path.GetTempPath(), "pos-" & Guid.NewGuid().ToString("N"))
+
+    Public Sub Apply()
+        connDataSource = Folder
+        connCatelog = "PurchaseOrder"
+        connID = "sa"
+        connPassword = "sa"
+        RefreshStrConn()
+        UserLoginName = "ADMIN"
+        UI.Reset()
+    End Sub
+End Class
+
+Public MustInherit Class OnCatalog
+    Implements IClassFixture(Of Catalog)
+    Protected ReadOnly Db As Catalog
+
+    Protected Sub New(ByVal Db As Catalog)
+        Me.Db = Db
+        Db.Apply()
+    End Sub
+
+    ''' <summary>The value of the first row's column, through DataHandler.</summary>
+    Protected Function Scalar(ByVal strSQL As String, ByVal ParamArray Values() As Object) As String
+        Dim Table As DataTable = GetDataTable(strSQL, Values)
+        If Table.Rows.Count = 0 Then Return Nothing
+        Return Table.Rows(0)(0) & ""
+    End Function
+
+    ''' <summary>The grid's values of one column, in order.</summary>
+    Protected Shared Function Column(ByVal Grid As DataGridView, ByVal Name As String) As String()
+        Return Grid.Rows.Cast(Of DataGridViewRow)().Where(Function(R) Not R.IsNewRow).Select(Function(R) R.Cells(Name).Value & "").ToArray()
+    End Function
+End Class
+
+Public Class UI
+    Public Shared Alerts As New List(Of String)
+    Private Shared Steps As New List(Of KeyValuePair(Of Type, Action(Of Form)))
+    Private Shared WithEvents Ticker As New Timer With {.Interval = 50}
+
+    Public Shared Sub Reset()
+        Alerts.Clear()
+        Steps.Clear()
+        Ticker.Start()
+    End Sub
+
+    ''' <summary>Runs the step on the next form of type T that the program shows.</summary>
+    Public Shared Sub OnForm(Of T As Form)(ByVal [Step] As Action(Of T))
+        Steps.Add(New KeyValuePair(Of Type, Action(Of Form))(GetType(T), Sub(F) [Step](CType(F, T))))
+    End Sub
+
+    ''' <summary>Shows the form as a user opens it and lets it load.</summary>
+    Public Shared Function Open(Of T As {Form, New})() As T
+        Dim F As New T
+        F.Show()
+        Application.DoEvents()
+        Return F
+    End Function
+
+    Public Shared ReadOnly Property Pending As Integer
+        Get
+            Return Steps.Count
+        End Get
+    End Property
+
+    Private Shared Sub Ticker_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Ticker.Tick
+        For Each F As Form In Application.OpenForms.Cast(Of Form).ToArray()
+            If Not F.Visible Then Continue For
+            If TypeOf F Is frmAlert Then
+                Dim A As frmAlert = CType(F, frmAlert)
+                If A.Tag IsNot Nothing Then Continue For
+                A.Tag = "answered"
+                Alerts.Add(A.tmpStr)
+                If A.btnOK.Visible Then A.btnOK.PerformClick() Else A.btnConfirm.PerformClick()
+                Exit Sub
+            ElseIf Steps.Count > 0 AndAlso F.GetType() Is Steps(0).Key AndAlso F.Tag Is Nothing Then
+                Dim [Step] As Action(Of Form) = Steps(0).Value
+                Steps.RemoveAt(0)
+                F.Tag = "driven"
+                [Step](F)
+                Exit Sub
+            End If
+        Next
+    End Sub
+End Class
