@@ -79,13 +79,14 @@ Public Class UI
                 If A.Tag IsNot Nothing Then Continue For
                 A.Tag = "answered"
                 Alerts.Add(A.tmpStr)
-                If A.btnOK.Visible Then A.btnOK.PerformClick() Else A.btnConfirm.PerformClick()
+                A.BeginInvoke(New Action(Sub() If A.btnOK.Visible Then A.btnOK.PerformClick() Else A.btnConfirm.PerformClick()))
                 Exit Sub
             ElseIf Steps.Count > 0 AndAlso F.GetType() Is Steps(0).Key AndAlso F.Tag Is Nothing Then
                 Dim [Step] As Action(Of Form) = Steps(0).Value
                 Steps.RemoveAt(0)
                 F.Tag = "driven"
-                [Step](F)
+                ' Run outside the tick, so that the timer can answer the dialogs that the step opens.
+                F.BeginInvoke(New Action(Sub() [Step](F)))
                 Exit Sub
             End If
         Next
