@@ -34,7 +34,6 @@ Public Class frmPOEnquiry
             ' Edit and Delete read the key through the column name "ID", so renaming this hidden
             ' column breaks both.
             .Columns.Add("ID", "Id")
-            .Columns(.Columns.Count - 1).Width = 0
             .Columns(.Columns.Count - 1).Visible = False
             .Columns(.Columns.Count - 1).DataPropertyName = "POHId"
         End With

@@ -29,7 +29,6 @@ Public Class frmStockCategory
             .Columns(.Columns.Count - 1).DataPropertyName = "StockCategoryIsValid"
             ' This column is hidden, but it is read by name ("ID") to load the selected record.
             .Columns.Add("ID", "Id")
-            .Columns(.Columns.Count - 1).Width = 0
             .Columns(.Columns.Count - 1).Visible = False
             .Columns(.Columns.Count - 1).DataPropertyName = "StockCategoryID"
         End With

@@ -32,7 +32,6 @@ Public Class frmStockGroup
             .Columns(.Columns.Count - 1).DataPropertyName = "StockGroupIsValid"
 
             .Columns.Add("ID", "Id")
-            .Columns(.Columns.Count - 1).Width = 0
             .Columns(.Columns.Count - 1).Visible = False
             .Columns(.Columns.Count - 1).DataPropertyName = "StockGroupID"
         End With

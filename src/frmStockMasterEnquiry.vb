@@ -54,7 +54,6 @@ Public Class frmStockMasterEnquiry
 
             'Hidden ID
             .Columns.Add("ID", "Id")
-            .Columns(.Columns.Count - 1).Width = 0
             .Columns(.Columns.Count - 1).Visible = False
             ' The column is named "ID" but bound to StockID, and edit and delete read it by the
             ' name "ID".

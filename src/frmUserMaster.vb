@@ -13,7 +13,6 @@ Public Class frmUserMaster
         '=========================================================
         With Me.DGV
             .Columns.Add("ID", "Id")
-            .Columns(.Columns.Count - 1).Width = 0
             .Columns(.Columns.Count - 1).Visible = False
             .Columns(.Columns.Count - 1).DataPropertyName = "UserID"
 
@@ -191,7 +190,7 @@ Public Class frmUserMaster
 
             If strState = "add" Then
                 If Not (.InsertRecord()) Then Exit Sub
-                UserID.Text = strNewCode
+                UserID.Text = .UserId
             Else
                 If Not (.UpdateRecord) Then Exit Sub
             End If

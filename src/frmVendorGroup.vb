@@ -24,7 +24,6 @@ Public Class frmVendorGroup
             .Columns(.Columns.Count - 1).DataPropertyName = "VendorGroupIsValid"
 
             .Columns.Add("ID", "Id")
-            .Columns(.Columns.Count - 1).Width = 0
             .Columns(.Columns.Count - 1).Visible = False
             .Columns(.Columns.Count - 1).DataPropertyName = "VendorGroupID"
 

@@ -36,7 +36,6 @@ Public Class frmVendorMasterEnquiry
             ' Edit and Delete read this hidden column by the name "ID", bound to VendorID, so the
             ' name must not change.
             .Columns.Add("ID", "Id")
-            .Columns(.Columns.Count - 1).Width = 0
             .Columns(.Columns.Count - 1).Visible = False
             .Columns(.Columns.Count - 1).DataPropertyName = "VendorID"
         End With

@@ -21,7 +21,6 @@ Public Class DataTests
             Assert.Contains("Initial Catalog=First", strConnection)
         Finally
             IO.File.Delete(Path)
-            Db.Apply()
         End Try
     End Sub
 

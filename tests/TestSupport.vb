@@ -1,14 +1,19 @@
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>
-''' A fresh catalog in a temporary folder for each test class, the first user logged in, and a
+''' A fresh catalog in a temporary folder for each test, the first user logged in, and a
 ''' timer that drives the program's dialogs: it answers each frmAlert with OK (or its one button),
 ''' noting its text in Alerts, and runs the queued steps on the dialogs that the program opens.
 ''' </summary>
 Public Class Catalog
-    Public ReadOnly Folder As String = IO.Path.Combine(IO.Path.GetTempPath(), "pos-" & Guid.NewGuid().ToString("N"))
+    Implements IDisposable
+    Private ReadOnly Root As String = IO.Path.Combine(IO.Path.GetTempPath(), "pos-" & Guid.NewGuid().ToString("N"))
+    Public Folder As String
 
+    ''' <summary>Points the program at a new catalog folder under this class's own.</summary>
     Public Sub Apply()
+        Folder = IO.Path.Combine(Root, Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(Folder)
         connDataSource = Folder
         connCatelog = "PurchaseOrder"
         connID = "sa"
@@ -16,6 +21,10 @@ Public Class Catalog
         RefreshStrConn()
         UserLoginName = "ADMIN"
         UI.Reset()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        If IO.Directory.Exists(Root) Then IO.Directory.Delete(Root, True)
     End Sub
 End Class
 
@@ -37,7 +46,11 @@ Public MustInherit Class OnCatalog
 
     ''' <summary>The grid's values of one column, in order.</summary>
     Protected Shared Function Column(ByVal Grid As DataGridView, ByVal Name As String) As String()
-        Return Grid.Rows.Cast(Of DataGridViewRow)().Where(Function(R) Not R.IsNewRow).Select(Function(R) R.Cells(Name).Value & "").ToArray()
+        Dim Values As New List(Of String)
+        For I As Integer = 0 To Grid.Rows.Count - 1
+            If Not Grid.Rows(I).IsNewRow Then Values.Add(Grid.Rows(I).Cells(Name).Value & "")
+        Next
+        Return Values.ToArray()
     End Function
 End Class
 
