@@ -247,14 +247,14 @@ Public Class frmStockCategory
     End Sub
     ' Standard
     Private Sub DGV_SelectionChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DGV.SelectionChanged
-        ' The guard avoids reading SelectedRows(0) from an empty grid.
+        ' The guard avoids reading SelectedRows(0) when no row is selected.
         If IsLoading Then Exit Sub
-        If DGV.Rows.Count <= 0 Then Exit Sub
+        If DGV.SelectedRows.Count <= 0 Then Exit Sub
         LoadInformation(Me.DGV.SelectedRows(0).Cells("ID").Value)
     End Sub
     ' Standard
     Private Sub DGV_CellClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGV.CellClick
-        If Not DGV.Rows.Count > 0 Then Exit Sub
+        If Not DGV.SelectedRows.Count > 0 Then Exit Sub
         LoadInformation(Me.DGV.SelectedRows(0).Cells("ID").Value)
     End Sub
     ' Standard

@@ -332,14 +332,14 @@ Public Class frmStockGroup
 
     Private Sub DGV_SelectionChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DGV.SelectionChanged
         If IsLoading = True Then Exit Sub
-        If DGV.Rows.Count <= 0 Then Exit Sub
+        If DGV.SelectedRows.Count <= 0 Then Exit Sub
         ' The hidden column is looked up by the name "ID" given in AssignColumn, not by its data
         ' property "StockGroupID". Renaming that column breaks both grid handlers.
         Call LoadInformation(DGV.SelectedRows(0).Cells("ID").Value)
     End Sub
 
     Private Sub DGV_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGV.CellClick
-        If DGV.Rows.Count <= 0 Then Exit Sub
+        If DGV.SelectedRows.Count <= 0 Then Exit Sub
         Call LoadInformation(DGV.SelectedRows(0).Cells("ID").Value)
     End Sub
 

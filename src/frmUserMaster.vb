@@ -326,14 +326,14 @@ Public Class frmUserMaster
 
     Private Sub DGV_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DGV.SelectionChanged
         If IsLoading = True Then Exit Sub
-        If DGV.Rows.Count <= 0 Then
+        If DGV.SelectedRows.Count <= 0 Then
             Exit Sub
         End If
         LoadInformation(DGV.SelectedRows(0).Cells("ID").Value)
     End Sub
 
     Private Sub DGV_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGV.CellClick
-        If DGV.Rows.Count <= 0 Then Exit Sub
+        If DGV.SelectedRows.Count <= 0 Then Exit Sub
         LoadInformation(DGV.SelectedRows(0).Cells("ID").Value)
     End Sub
 

@@ -259,12 +259,12 @@ Public Class frmVendorGroup
 
     Private Sub DGV_SelectionChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DGV.SelectionChanged
         If IsLoading Then Exit Sub
-        If DGV.Rows.Count <= 0 Then Exit Sub
+        If DGV.SelectedRows.Count <= 0 Then Exit Sub
         Call LoadInformation(DGV.SelectedRows(0).Cells("ID").Value)
     End Sub
 
     Private Sub DGV_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGV.CellClick
-        If Not DGV.Rows.Count > 0 Then Exit Sub
+        If Not DGV.SelectedRows.Count > 0 Then Exit Sub
         Call LoadInformation(DGV.SelectedRows(0).Cells("ID").Value)
     End Sub
 

@@ -33,8 +33,8 @@ Public Class MasterTests
     End Function
 
     Private Shared Sub SelectRow(ByVal Grid As DataGridView, ByVal Index As Integer)
-        ' As a click on the row: it is selected, then CellClick.
-        Grid.Rows(Index).Selected = True
+        ' As a click on the row: it becomes the current one, then CellClick.
+        Grid.CurrentCell = Grid.Rows(Index).Cells(Grid.Columns.Cast(Of DataGridViewColumn).First(Function(C) C.Visible).Index)
         GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Grid, {New DataGridViewCellEventArgs(0, Index)})
     End Sub
 
