@@ -385,6 +385,11 @@ Partial Class frmStockMasterEntry
         Me.DGVVendor.Location = New System.Drawing.Point(6, 18)
         Me.DGVVendor.Name = "DGVVendor"
         Me.DGVVendor.Size = New System.Drawing.Size(338, 120)
+        Me.DGVVendor.AllowUserToAddRows = False
+        Me.DGVVendor.ReadOnly = True
+        Me.DGVVendor.RowHeadersVisible = False
+        Me.DGVVendor.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
+        Me.DGVVendor.MultiSelect = False
         '
         'lblVendorCode
         '
@@ -452,6 +457,11 @@ Partial Class frmStockMasterEntry
         Me.DGVUOM.Location = New System.Drawing.Point(6, 18)
         Me.DGVUOM.Name = "DGVUOM"
         Me.DGVUOM.Size = New System.Drawing.Size(338, 100)
+        Me.DGVUOM.AllowUserToAddRows = False
+        Me.DGVUOM.ReadOnly = True
+        Me.DGVUOM.RowHeadersVisible = False
+        Me.DGVUOM.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
+        Me.DGVUOM.MultiSelect = False
         '
         'lblStockUOMCode
         '

@@ -11,10 +11,6 @@ Public Class frmStockMasterEntry
             StockVendorVendorCode.Items.Add(DR("VendorCode"))
         Loop
         DR.Close()
-        DGVVendor.ReadOnly = True
-        DGVUOM.ReadOnly = True
-        DGVVendor.SelectionMode = DataGridViewSelectionMode.FullRowSelect
-        DGVUOM.SelectionMode = DataGridViewSelectionMode.FullRowSelect
         LoadLists()
     End Sub
 
@@ -141,8 +137,8 @@ Public Class frmStockMasterEntry
 
     '/// the stock's vendors and units of measure
     Private Sub LoadLists()
-        DGVVendor.DataSource = GetDataTable("SELECT StockVendorId, StockVendorVendorCode, StockVendorUOM, StockVendorUnitPrice FROM StockVendor Where StockVendorStockCode = ? Order By StockVendorVendorCode", StockCode.Text)
-        DGVUOM.DataSource = GetDataTable("SELECT StockUOMId, StockUOMCode, StockUOMRate, StockUOMCostPrice, StockUOMPrice, StockUOMMinSellPrice, StockUOMRemark1 FROM StockUOM Where StockUOMStockCode = ? Order By StockUOMCode", StockCode.Text)
+        DGVVendor.DataSource = GetDataTable("SELECT StockVendorId, StockVendorVendorCode AS [Vendor], StockVendorUOM AS [UOM], StockVendorUnitPrice AS [Unit Price] FROM StockVendor Where StockVendorStockCode = ? Order By StockVendorVendorCode", StockCode.Text)
+        DGVUOM.DataSource = GetDataTable("SELECT StockUOMId, StockUOMCode AS [UOM], StockUOMRate AS [Rate], StockUOMCostPrice AS [Cost Price], StockUOMPrice AS [Price], StockUOMMinSellPrice AS [Min Sell], StockUOMRemark1 AS [Remark] FROM StockUOM Where StockUOMStockCode = ? Order By StockUOMCode", StockCode.Text)
         DGVVendor.Columns(0).Visible = False
         DGVUOM.Columns(0).Visible = False
     End Sub

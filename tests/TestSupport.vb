@@ -70,6 +70,17 @@ Public Class UI
         Steps.Add(New KeyValuePair(Of Type, Action(Of Form))(GetType(T), Sub(F) [Step](CType(F, T))))
     End Sub
 
+    ''' <summary>Answers the next file dialog that the program shows with this file, as a user types its name and clicks Open.</summary>
+    Public Shared Sub OnFileDialog(ByVal FileName As String)
+        Dim Flags As Reflection.BindingFlags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+        Steps.Add(New KeyValuePair(Of Type, Action(Of Form))(GetType(CommonDialog).GetNestedType("DialogForm", Reflection.BindingFlags.NonPublic),
+            Sub(F)
+                Dim Dialog As Object = F.GetType().GetField("owner", Flags).GetValue(F)
+                CType(GetType(FileDialog).GetField("fileNameComboBox", Flags).GetValue(Dialog), ComboBox).Text = FileName
+                CType(GetType(FileDialog).GetField("openSaveButton", Flags).GetValue(Dialog), Button).PerformClick()
+            End Sub))
+    End Sub
+
     ''' <summary>Shows the form as a user opens it and lets it load.</summary>
     Public Shared Function Open(Of T As {Form, New})() As T
         Dim F As New T
