@@ -71,6 +71,11 @@ Public Class frmPOEntry
         IsCalculating = False
     End Sub
 
+    ' A value typed into the new row is committed after CellEndEdit, and without CellValueChanged.
+    Private Sub DGVLines_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGVLines.CellEndEdit
+        BeginInvoke(New Action(Of Object, DataGridViewCellEventArgs)(AddressOf DGVLines_CellValueChanged), sender, e)
+    End Sub
+
     Private Sub SaveAction()
         If strState = "add" Then
             If Alert("Save it?", 2) = False Then Exit Sub
