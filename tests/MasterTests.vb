@@ -106,6 +106,10 @@ Public Class MasterTests
         F.btnDelete.PerformClick()
         Assert.Equal("2", Scalar("Select UserLevel From UserMaster Where UserCode = 'BOSS'"))
         Assert.Equal("1", Scalar("Select UserLevel From UserMaster Where UserCode = 'CLERK'"))
+        F.btnAdd.PerformClick()
+        F.UserCode.Text = "CLERK"
+        F.btnDelete.PerformClick()
+        F.btnExit.PerformClick()
 
         Assert.Equal({"CLERK"}, Search(F, 0, "CLE"))
         Assert.Equal({"BOSS"}, Search(F, 1, "boss"))
@@ -115,6 +119,7 @@ Public Class MasterTests
         F.btnDelete.PerformClick()
         Assert.Equal({"ADMIN", "BOSS"}, Column(F.DGV, "UserCode"))
         Assert.True(New cLogin().Login("BOSS", "pw"))
+        Assert.Equal({"Save it?", "Save it?", "Update it?", "Save it?", "User Code Duplicated!", "Delete 'CLERK'?"}, UI.Alerts)
         F.Close()
     End Sub
 
