@@ -32,12 +32,6 @@ Public Class MasterTests
         Return Column(Grid, Grid.Columns.Cast(Of DataGridViewColumn).Where(Function(C) C.Visible).ElementAt(Index).Name)
     End Function
 
-    Private Shared Sub SelectRow(ByVal Grid As DataGridView, ByVal Index As Integer)
-        ' As a click on the row: it becomes the current one, then CellClick.
-        Grid.CurrentCell = Grid.Rows(Index).Cells(Grid.Columns.Cast(Of DataGridViewColumn).First(Function(C) C.Visible).Index)
-        GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Grid, {New DataGridViewCellEventArgs(0, Index)})
-    End Sub
-
     ''' <summary>Two records added, one edited, a search by each field, one deleted, on a group-like master form.</summary>
     Private Sub GroupMasterRoundTrip(ByVal F As Form, ByVal Table As String)
         AddRecord(F, Table, "G1", "Group One")
@@ -46,13 +40,13 @@ Public Class MasterTests
         Assert.Equal({"G2"}, Search(F, 1, "two"))
 
         Assert.Equal({"G1", "G2"}, Search(F, 0, ""))
-        SelectRow(Find(Of DataGridView)(F, "DGV"), 1)
+        ClickRow(Find(Of DataGridView)(F, "DGV"), 1)
         Click(F, "btnEdit")
         Find(Of TextBox)(F, Table & "Desc").Text = "Group 2"
         Click(F, "btnDelete")
         Assert.Equal("Group 2", Scalar("Select " & Table & "Desc From " & Table & " Where " & Table & "Code = 'G2'"))
 
-        SelectRow(Find(Of DataGridView)(F, "DGV"), 0)
+        ClickRow(Find(Of DataGridView)(F, "DGV"), 0)
         Click(F, "btnDelete")
         Assert.Equal({"G2"}, Column(Find(Of DataGridView)(F, "DGV"), 0))
         Assert.Equal({"Save it?", "Save it?", "Update it?", "Delete 'G1'?"}, UI.Alerts)
@@ -114,7 +108,7 @@ Public Class MasterTests
         Assert.Equal({"CLERK"}, Search(F, 0, "CLE"))
         Assert.Equal({"BOSS"}, Search(F, 1, "boss"))
         Assert.Equal({"ADMIN", "BOSS", "CLERK"}, Search(F, 0, ""))
-        SelectRow(F.DGV, 2)
+        ClickRow(F.DGV, 2)
         Assert.Equal("MANAGER", F.UserLevel.Text)
         F.btnDelete.PerformClick()
         Assert.Equal({"ADMIN", "BOSS"}, Column(F.DGV, "UserCode"))
@@ -141,7 +135,7 @@ Public Class MasterTests
         Assert.Equal({"V1", "V2"}, Column(F.DGV, "VendorCode"))
         Assert.Equal("LOCAL", Scalar("Select VendorGroup From VendorMaster Where VendorCode = 'V2'"))
 
-        SelectRow(F.DGV, 0)
+        ClickRow(F.DGV, 0)
         UI.OnForm(Of frmVendorMasterEntry)(Sub(E)
                                                Assert.Equal("Ipoh", E.VendorCity.Text)
                                                E.VendorDesc.Text = "First vendor"

@@ -18,10 +18,6 @@ Public Class POTests
         If Price IsNot Nothing Then Row.Cells("PODUnitPrice").Value = Price
     End Sub
 
-    Private Shared Sub ClickRow(ByVal Grid As DataGridView, ByVal Index As Integer)
-        Grid.CurrentCell = Grid.Rows(Index).Cells(0)
-    End Sub
-
     <Fact>
     Public Sub PurchaseOrdersAddEditSearchDelete()
         Dim F As frmPOEnquiry = UI.Open(Of frmPOEnquiry)()

@@ -5,10 +5,6 @@ Public Class StockTests
         MyBase.New(Db)
     End Sub
 
-    Private Shared Sub ClickRow(ByVal Grid As DataGridView, ByVal Index As Integer)
-        Grid.CurrentCell = Grid.Rows(Index).Cells(Grid.Columns.Cast(Of DataGridViewColumn).First(Function(C) C.Visible).Index)
-    End Sub
-
     <Fact>
     Public Sub StockAddEditSearchVendorsUnitsDelete()
         Dim Id As String = ""

@@ -44,6 +44,12 @@ Public MustInherit Class OnCatalog
         Return Table.Rows(0)(0) & ""
     End Function
 
+    Protected Shared Sub ClickRow(ByVal Grid As DataGridView, ByVal Index As Integer)
+        ' As a click on the row: it becomes the current one, then CellClick.
+        Grid.CurrentCell = Grid.Rows(Index).Cells(Grid.Columns.Cast(Of DataGridViewColumn).First(Function(C) C.Visible).Index)
+        GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Grid, {New DataGridViewCellEventArgs(0, Index)})
+    End Sub
+
     ''' <summary>The grid's values of one column, in order.</summary>
     Protected Shared Function Column(ByVal Grid As DataGridView, ByVal Name As String) As String()
         Dim Values As New List(Of String)
