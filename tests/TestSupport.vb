@@ -95,12 +95,6 @@ Public Class UI
         Return F
     End Function
 
-    Public Shared ReadOnly Property Pending As Integer
-        Get
-            Return Steps.Count
-        End Get
-    End Property
-
     Private Shared Sub Ticker_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Ticker.Tick
         For Each F As Form In Application.OpenForms.Cast(Of Form).ToArray()
             If Not F.Visible Then Continue For
