@@ -3,7 +3,8 @@
 ' calls, handing the work on to SQLite through Mono.Data.Sqlite. The connection string's
 ' Data Source names a folder (a relative one is taken from the program's folder) and its
 ' Initial Catalog a database file in it; a catalog that does not exist yet is created from
-' Schema.sql beside the program. User ID and Password are taken and not checked.
+' Schema.sql beside the program, its text columns compared without regard to case as in SQL
+' Server's default collation. User ID and Password are taken and not checked.
 Imports System.IO
 Imports System.Text.RegularExpressions
 Imports Mono.Data.Sqlite
@@ -67,7 +68,7 @@ Namespace Global.System.Data.OleDb
                     Cmd.Parameters.AddWithValue("?", Proc.Groups(2).Value)
                     Cmd.Parameters.AddWithValue("?", Proc.Groups(3).Value)
                 ElseIf Batch.Trim <> "" Then
-                    Cmd.CommandText = Batch
+                    Cmd.CommandText = Regex.Replace(Batch, "\bvarchar\s*\(\s*\d+\s*\)", "$0 COLLATE NOCASE", RegexOptions.IgnoreCase)
                 End If
                 If Batch.Trim <> "" Then Cmd.ExecuteNonQuery()
                 Cmd.Parameters.Clear()

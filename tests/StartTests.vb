@@ -34,6 +34,28 @@ Public Class StartTests
     End Sub
 
     <Fact>
+    Public Sub PasswordTypedInAnotherCaseLogsIn()
+        ' frmUserMaster's password box upper-cases it; as on SQL Server, the case does not matter at login.
+        Dim Users As frmUserMaster = UI.Open(Of frmUserMaster)()
+        Users.btnAdd.PerformClick()
+        Users.UserCode.Text = "CLERK"
+        Users.UserPass.Text = "PW1"
+        Users.UserLevel.Text = "USER"
+        Users.btnDelete.PerformClick()
+        Users.Close()
+        UI.OnForm(Of frmLogin)(Sub(F)
+                                   F.UserCode.Text = "CLERK"
+                                   F.UserPass.Text = "pw1"
+                                   F.btnLogin.PerformClick()
+                                   If F.Visible Then F.btnExit.PerformClick()
+                               End Sub)
+        UI.OnForm(Of MDI)(Sub(F) F.Close())
+        LoadingAPI.Main()
+        Assert.Equal("CLERK", UserLoginName)
+        Assert.Equal({"Save it?"}, UI.Alerts)
+    End Sub
+
+    <Fact>
     Public Sub WrongPasswordIsRefusedAndTheFormStays()
         GetConnValue()
         Dim StillOpen As Boolean
