@@ -72,14 +72,24 @@ Public Class StartTests
     End Sub
 
     <Fact>
-    Public Sub ConfigurationSavedIsWhatGetConnValueReadsNext()
+    Public Sub ConfigurationTypedIntoTheGridIsWhatGetConnValueReadsNext()
         Dim Config As frmConfig = UI.Open(Of frmConfig)()
         Assert.Equal(Db.Folder, Config.DGV.Rows(0).Cells("DBServer").Value)
-        Config.DGV.Rows(0).Cells("CounterCode").Value = "Till 9"
+        ' As a user types: into the cell's editor, then the current cell moves on, into the new row too.
+        Dim TypeCell = Sub(Row As Integer, Name As String, Value As String)
+                           Config.DGV.CurrentCell = Config.DGV.Rows(Row).Cells(Name)
+                           Config.DGV.BeginEdit(True)
+                           Config.DGV.EditingControl.Text = Value
+                       End Sub
+        TypeCell(0, "CounterCode", "Till 9")
+        For Each Cell As String In {"DBServer|" & Db.Folder, "DBName|Branch", "DBUser|sa", "DBPass|sa", "CounterCode|User2", "DBTag|Branch"}
+            TypeCell(1, Cell.Split("|")(0), Cell.Split("|")(1))
+        Next
         Config.btnSave.PerformClick()
         Config.btnExit.PerformClick()
         GetConnValue()
         Assert.Equal("Till 9", CounterCode)
+        Assert.Equal({"Purchase Order", "Branch"}, ALDBTag.ToArray())
         Assert.Single(UI.Alerts)
     End Sub
 End Class
