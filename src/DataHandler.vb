@@ -42,7 +42,13 @@ Module DataHandler
             .CommandText = strSQL
             AddParameters(olecmd, Values)
             '/// execute sql (can use both execute and readed)
-            DR = .ExecuteReader(CommandBehavior.CloseConnection)
+            Try
+                DR = .ExecuteReader(CommandBehavior.CloseConnection)
+            Catch
+                ' No reader exists to close the connection.
+                .Connection.Close()
+                Throw
+            End Try
         End With
         ' The reader is also kept in the shared DR, and the next call here or in ExecuteSQL
         ' replaces it.
@@ -55,7 +61,7 @@ Module DataHandler
     '/////////////////////////
 
     Public Function GetDataSet(ByVal strSQL As String) As DataSet
-        ' Any error is caught and the function returns Nothing, so callers must check for Nothing.
+        ' An error reaches the caller, as in ExecuteScalar.
         Try
             'Connect Server
             Dim myAdapter As New OleDbDataAdapter(strSQL, strConnection)
@@ -63,6 +69,7 @@ Module DataHandler
             myAdapter.Fill(myData)
             Return myData
         Catch ex As Exception
+            Throw
         End Try
     End Function
 
@@ -80,9 +87,9 @@ Module DataHandler
             myTable = New DataTable()
             myAdapter.Fill(myTable)
         Catch ex As Exception
+            ' A failed query is not shown as an empty result.
+            Throw
         End Try
-        ' This is Nothing if creating the table failed. If Fill failed, it is the table with
-        ' whatever rows were loaded, which may be none.
         Return myTable
     End Function
 
@@ -104,28 +111,31 @@ Module DataHandler
         con.Close()
         '//// open database
         con.Open()
-        '//// set sql command
-        Olecmd.CommandText = strSQL
-        AddParameters(Olecmd, Values)
-        '//// execute sql (can use both execute and readed)
-        Olecmd.ExecuteNonQuery()
-        '//// read new id
-        With Olecmd
-            ' This runs on the same open connection right after the statement so @@IDENTITY sees
-            ' that session's last identity value. If there is none, the value is NULL and strNewId
-            ' becomes "".
-            .CommandText = "SELECT @@IDENTITY AS NewID"
-            .Parameters.Clear()
-            ' CloseConnection closes con once this reader is closed. DR is dropped without Close,
-            ' so the con.Close below is what ends the connection.
-            DR = .ExecuteReader(CommandBehavior.CloseConnection)
-            If DR.Read() Then         '  // if have data
-                strNewId = DR("NewId") & ""
-            End If
-            DR = Nothing
-        End With
-        '//// close database
-        con.Close()
+        Try
+            '//// set sql command
+            Olecmd.CommandText = strSQL
+            AddParameters(Olecmd, Values)
+            '//// execute sql (can use both execute and readed)
+            Olecmd.ExecuteNonQuery()
+            '//// read new id
+            With Olecmd
+                ' This runs on the same open connection right after the statement so @@IDENTITY sees
+                ' that session's last identity value. If there is none, the value is NULL and strNewId
+                ' becomes "".
+                .CommandText = "SELECT @@IDENTITY AS NewID"
+                .Parameters.Clear()
+                ' CloseConnection closes con once this reader is closed. DR is dropped without Close,
+                ' so the con.Close below is what ends the connection.
+                DR = .ExecuteReader(CommandBehavior.CloseConnection)
+                If DR.Read() Then         '  // if have data
+                    strNewId = DR("NewId") & ""
+                End If
+                DR = Nothing
+            End With
+        Finally
+            '//// close database
+            con.Close()
+        End Try
 
     End Sub
 
@@ -154,10 +164,11 @@ Module DataHandler
                 ' This is the first column of the first row: Nothing when there are no rows, and
                 ' DBNull.Value when that value is NULL.
                 RtnValue = .ExecuteScalar
-                .Connection.Close()
             End With
         Catch ex As Exception
             Throw
+        Finally
+            Olecmd.Connection.Close()
         End Try
 
         Return RtnValue

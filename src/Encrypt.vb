@@ -103,6 +103,12 @@ Public Class RijndaelSimple
         ReDim plainTextBytes(cipherTextBytes.Length)
         Dim decryptedByteCount As Integer
         decryptedByteCount = cryptoStream.Read(plainTextBytes, 0, plainTextBytes.Length)
+        ' A single Read may return only part of the text, so the rest is read until none is left.
+        Dim readCount As Integer = decryptedByteCount
+        Do While readCount > 0
+            readCount = cryptoStream.Read(plainTextBytes, decryptedByteCount, plainTextBytes.Length - decryptedByteCount)
+            decryptedByteCount = decryptedByteCount + readCount
+        Loop
 
         memoryStream.Close()
         cryptoStream.Close()

@@ -58,10 +58,12 @@ Public Class MDI
     ''' </summary>
     Private Sub StockGroupToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StockGroupToolStripMenuItem.Click
         ' ShowDialog blocks until the form closes and does not make it an MDI child, so these
-        ' forms never appear in MdiChildren or in the window layouts.
+        ' forms never appear in MdiChildren or in the window layouts. A closed dialog is only
+        ' hidden, so each is disposed after use.
         Dim frmStockMasterEnquiry As New frmStockMasterEnquiry
         With frmStockMasterEnquiry
             .ShowDialog()
+            .Dispose()
         End With
         frmStockMasterEnquiry = Nothing
     End Sub
@@ -73,6 +75,7 @@ Public Class MDI
         Dim frmStockMaster As New frmStockGroup
         With frmStockMaster
             .ShowDialog()
+            .Dispose()
         End With
         frmStockMaster = Nothing
     End Sub
@@ -80,6 +83,7 @@ Public Class MDI
         Dim frmStockCategory As New frmStockCategory
         With frmStockCategory
             .ShowDialog()
+            .Dispose()
         End With
         frmStockCategory = Nothing
     End Sub
@@ -87,6 +91,7 @@ Public Class MDI
         Dim frmVendorGroup As New frmVendorGroup
         With frmVendorGroup
             .ShowDialog()
+            .Dispose()
         End With
         frmVendorGroup = Nothing
     End Sub
@@ -94,6 +99,7 @@ Public Class MDI
         Dim frmVendorMaster As New frmVendorMasterEnquiry
         With frmVendorMaster
             .ShowDialog()
+            .Dispose()
         End With
         frmVendorMaster = Nothing
     End Sub
@@ -101,6 +107,7 @@ Public Class MDI
         Dim frmPO As New frmPOEnquiry
         With frmPO
             .ShowDialog()
+            .Dispose()
         End With
         frmPO = Nothing
     End Sub
@@ -108,6 +115,7 @@ Public Class MDI
         Dim frmConfig As New frmConfig
         With frmConfig
             .ShowDialog()
+            .Dispose()
         End With
         frmConfig = Nothing
     End Sub
@@ -115,6 +123,7 @@ Public Class MDI
         Dim frmUserMaster As New frmUserMaster
         With frmUserMaster
             .ShowDialog()
+            .Dispose()
         End With
         frmUserMaster = Nothing
     End Sub
@@ -122,6 +131,7 @@ Public Class MDI
         Dim frmBackup As New frmBackup
         With frmBackup
             .ShowDialog()
+            .Dispose()
         End With
         frmBackup = Nothing
     End Sub
@@ -129,6 +139,7 @@ Public Class MDI
         Dim frmMasterReport As New frmReportMaster
         With frmMasterReport
             .ShowDialog()
+            .Dispose()
         End With
         frmMasterReport = Nothing
     End Sub
@@ -136,6 +147,7 @@ Public Class MDI
         Dim frmPurchaseReports As New frmReportPurchase
         With frmPurchaseReports
             .ShowDialog()
+            .Dispose()
         End With
         frmPurchaseReports = Nothing
     End Sub

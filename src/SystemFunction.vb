@@ -111,8 +111,8 @@ Partial Module SystemFunction
         '/////////////////////////
         Public Function GetConnValue() As Boolean
             ' Row 0 of Config.xml is the active database, and every row is appended to the AL
-            ' lists. A second call appends the rows again. The function always returns True, even
-            ' after the error message.
+            ' lists. A second call appends the rows again. After the error message the function
+            ' returns False.
             GetConnValue = False
             Try
                 Dim tmpDs As New DataSet
@@ -144,9 +144,8 @@ Partial Module SystemFunction
 
             Catch ex As Exception
                 MsgBox(ex.Message)
+                Exit Function
             End Try
-            ' This runs even after a failure, so strConnection uses whichever fields were set
-            ' before the error.
             Call RefreshStrConn()
             GetConnValue = True
         End Function

@@ -90,7 +90,10 @@ Public Class cPOHeader
         FetchById = False
         Call ClearRecord()
         dtrTemp = GetDataReader("Select * from POHeader Where POHId = ?", strParentId)
-        If dtrTemp.Read = False Then Exit Function
+        If dtrTemp.Read = False Then
+            dtrTemp.Close()
+            Exit Function
+        End If
         POHId = dtrTemp("POHId") & ""
         POHNo = dtrTemp("POHNo") & ""
         POHDate = dtrTemp("POHDate") & ""

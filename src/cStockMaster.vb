@@ -63,6 +63,7 @@ Public Class cStockMaster
         StockCreateDate = ""
         StockLastUpdateBy = ""
         StockLastUpdateDate = ""
+        StockPic = Nothing
     End Sub
     Function RecordIsValid(ByVal strState As String) As Boolean
         RecordIsValid = False
@@ -144,6 +145,8 @@ Public Class cStockMaster
 
         DataHandler.ExecuteSQL(strSQL, strNewId)
         StockId = strNewId
+        ' The record is saved; a picture that fails to upload is reported but does not undo it.
+        InsertRecord = True
 
         'do picture upload
         Try
@@ -317,6 +320,7 @@ Public Class cStockMaster
         Else
             LoadInfor = False
         End If
+        RS.Close()
 
     End Function
     Function DeleteRecord(ByVal strParentID As String) As Boolean

@@ -168,6 +168,7 @@ Public Class cStockUOM
         Else
             LoadInfor = False
         End If
+        RS.Close()
 
     End Function
     Function DeleteRecord(ByVal strParentID As String) As Boolean

@@ -150,6 +150,7 @@ Public Class cStockVendor
         Call ClearRecord()
         dtrTemp = GetDataReader(strQuery)
         If dtrTemp.Read Then
+            StockVendorId = dtrTemp("StockVendorId") & ""
             StockVendorStockCode = dtrTemp("StockVendorStockCode") & ""
             StockVendorVendorCode = dtrTemp("StockVendorVendorCode") & ""
             StockVendorUOM = dtrTemp("StockVendorUOM") & ""
@@ -164,6 +165,7 @@ Public Class cStockVendor
         Else
             LoadInfor = False
         End If
+        dtrTemp.Close()
     End Function
     Public Function DeleteRecord(ByVal strParentID As String) As Boolean
         DeleteRecord = False

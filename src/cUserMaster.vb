@@ -53,6 +53,7 @@ Public Class cUserMaster
         DR = GetDataReader(strSQL)
 
         If DR.HasRows = False Then
+            DR.Close()
             Exit Function
         End If
 

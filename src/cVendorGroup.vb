@@ -161,6 +161,7 @@ Public Class cVendorGroup
         Else
             LoadInfor = False
         End If
+        dtrTemp.Close()
     End Function
     Public Function DeleteRecord(ByVal strParentID As String) As Boolean
         DeleteRecord = False

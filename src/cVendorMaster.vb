@@ -277,6 +277,7 @@ Public Class cVendorMaster
         Else
             blnFound = False
         End If
+        objRs.Close()
         Return blnFound
     End Function
 

@@ -34,6 +34,7 @@ Public Class frmBackup
             ExecuteSQL(strSQL, "")
         Catch ex
             Call Alert(ex.Message, "1")
+            Exit Sub
         End Try
         Call Alert("Backup Successful", "1")
     End Sub
@@ -91,19 +92,24 @@ Public Class frmBackup
         End If
 
         Dim dsDatabase As DataSet
-        ' Sessions are listed before the catalog switch; spids from 51 are user sessions.
-        dsDatabase = GetDataSet("SELECT SPID FROM master.dbo.sysprocesses Where spid >= 51 and loginame = 'sa'")
+        ' Sessions are listed before the catalog switch; spids from 51 are user sessions, and only
+        ' those on the database being restored are ended, whatever their login.
+        dsDatabase = GetDataSet("SELECT SPID FROM master.dbo.sysprocesses Where spid >= 51 and dbid = db_id('" & RpStr(txtDatabaseName.Text) & "')")
 
         ' A database cannot be restored while a connection uses it.
+        Dim strCatelog As String = connCatelog
         connCatelog = "Master"
         RefreshStrConn()
 
-        ' The first failed kill aborts before any restore is attempted.
+        ' The first failed kill aborts before any restore is attempted, and the program goes back
+        ' to its own database.
         For intN = 0 To dsDatabase.Tables(0).Rows.Count - 1
             Try
                 ExecuteSQL("Kill " & dsDatabase.Tables(0).Rows(intN)("SPID"), "")
             Catch ex
                 Call Alert(ex.Message, "1")
+                connCatelog = strCatelog
+                RefreshStrConn()
                 Exit Sub
             End Try
         Next
@@ -117,6 +123,8 @@ Public Class frmBackup
             ExecuteSQL(strSQL, "")
         Catch ex
             Call Alert(ex.Message, "1")
+            connCatelog = strCatelog
+            RefreshStrConn()
             Exit Sub
         End Try
         Call Alert("Backup Successful, System Will Automatically Exit", "1")

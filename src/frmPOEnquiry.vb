@@ -103,6 +103,7 @@ Public Class frmPOEnquiry
         With lfrmSearch
             .POHeader()
             .ShowDialog()
+            .Dispose()
 
             ' If the search form reports no search, the grid keeps its current rows.
             If Not .strState Then Exit Sub
@@ -155,6 +156,7 @@ Public Class frmPOEnquiry
             .POHCurrencyCode.SelectedIndex = 0
             .POHStatus.SelectedIndex = 0
             .ShowDialog()
+            .Dispose()
 
             ' The list reloads however the dialog was closed, cancel included.
             SearchAction(GenerateQuery())
@@ -175,6 +177,7 @@ Public Class frmPOEnquiry
             .POHStatus.SelectedIndex = 0
             .LoadInformation(DGV.SelectedRows(0).Cells.Item("ID").Value)
             .ShowDialog()
+            .Dispose()
 
             SearchAction(GenerateQuery())
 

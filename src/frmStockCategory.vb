@@ -152,8 +152,7 @@ Public Class frmStockCategory
                 If Not .UpdateRecord(StockCategoryID.Text) Then Exit Sub
             End If
         End With
-        ' Only an edit refreshes the grid, so a new record does not appear until the next search.
-        If strState = "edit" Then SearchAction()
+        SearchAction()
         strState = ""
         InitControl(False)
         GSearch.Enabled = True
@@ -276,7 +275,7 @@ Public Class frmStockCategory
     Private Sub KeyEvent_FunctionKey(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         If e.KeyCode = Keys.F11 Then
             Me.DGV.Focus()
-        ElseIf e.KeyCode = Keys.F1 Then
+        ElseIf e.KeyCode = Keys.F1 And btnAdd.Enabled Then
             AddAction()
         ElseIf e.KeyCode = Keys.F5 Then
             SearchAction()

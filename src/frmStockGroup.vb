@@ -194,7 +194,7 @@ Public Class frmStockGroup
             End If
         End With
 
-        If strState = "edit" Then SearchAction()
+        SearchAction()
 
         strState = ""
 
@@ -362,7 +362,7 @@ Public Class frmStockGroup
     Private Sub KeyEvent_FunctionKey(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.F11 Then
             DGV.Focus()
-        ElseIf e.KeyCode = Keys.F1 Then
+        ElseIf e.KeyCode = Keys.F1 And btnAdd.Enabled Then
             Call AddAction()
         ElseIf e.KeyCode = Keys.F5 Then
             Call SearchAction()

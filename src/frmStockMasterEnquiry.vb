@@ -124,6 +124,7 @@ Public Class frmStockMasterEnquiry
         With frm
             .StockMaster()
             .ShowDialog()
+            .Dispose()
             ' A cancelled search leaves the current list on screen.
             If .strState = False Then Exit Sub
             SearchAction(.strSQL)
@@ -162,6 +163,7 @@ Public Class frmStockMasterEnquiry
             .LoadCategoryCombo(.StockCategory)
             .LoadGroupCombo(.StockGroup)
             .ShowDialog()
+            .Dispose()
             ' The list is reloaded whether the entry form saved or was cancelled.
             SearchAction(GenerateQuery)
         End With
@@ -178,6 +180,7 @@ Public Class frmStockMasterEnquiry
             .LoadInformation(CStr(DGV.SelectedRows(0).Cells("ID").Value))
             .StockCode.ReadOnly = True
             .ShowDialog()
+            .Dispose()
             SearchAction(GenerateQuery)
         End With
     End Sub
@@ -191,6 +194,7 @@ Public Class frmStockMasterEnquiry
             ' is renamed.
             If .DeleteRecord(CStr(DGV.SelectedRows(0).Cells("ID").Value)) = False Then
                 SystemFunction.Alert("Delete Record Failed", "1")
+                Exit Sub
             End If
         End With
         obj = Nothing

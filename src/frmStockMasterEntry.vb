@@ -124,11 +124,11 @@ Public Class frmStockMasterEntry
                 End If
             End If
         End With
+        Close()
     End Sub
 
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
         SaveAction()
-        Close()
     End Sub
 
     Private Sub btnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExit.Click

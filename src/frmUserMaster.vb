@@ -196,9 +196,7 @@ Public Class frmUserMaster
             End If
         End With
 
-        If strState = "edit" Then
-            SearchAction()
-        End If
+        SearchAction()
 
         strState = ""
         InitControl(False)
@@ -353,7 +351,7 @@ Public Class frmUserMaster
     Private Sub KeyEvent_FunctionKey(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.F11 Then
             Me.DGV.Focus()
-        ElseIf e.KeyCode = Keys.F1 Then
+        ElseIf e.KeyCode = Keys.F1 And btnAdd.Enabled Then
             AddAction()
         ElseIf e.KeyCode = Keys.F5 Then
             SearchAction()

@@ -146,9 +146,7 @@ Public Class frmVendorGroup
             End If
         End With
 
-        If strState = "edit" Then
-            SearchAction()
-        End If
+        SearchAction()
 
         strState = ""
         InitControl(False)
@@ -286,7 +284,7 @@ Public Class frmVendorGroup
             DGV.Focus()
         End If
 
-        If e.KeyCode = Keys.F1 Then
+        If e.KeyCode = Keys.F1 And btnAdd.Enabled Then
             Call AddAction()
         End If
 

@@ -95,6 +95,7 @@ Public Class frmVendorMasterEnquiry
         With New frmVendorMasterSearch
             .VendorMaster()
             .ShowDialog()
+            .Dispose()
             ' When strState is False the grid keeps its current rows.
             If .strState = False Then Exit Sub
 
@@ -134,6 +135,7 @@ Public Class frmVendorMasterEnquiry
             .strState = "add"
             .LoadGroupCombo(.VendorGroup)
             .ShowDialog()
+            .Dispose()
             ' Runs after the dialog closes whether or not anything was saved, and drops any filter
             ' applied through Search.
             SearchAction(GenerateQuery)
@@ -151,6 +153,7 @@ Public Class frmVendorMasterEnquiry
             ' The code stays fixed while editing; only the other fields can change.
             .VendorCode.ReadOnly = True
             .ShowDialog()
+            .Dispose()
 
             SearchAction(GenerateQuery)
         End With

@@ -101,12 +101,12 @@ Public Class frmVendorMasterEntry
                 End If
             End If
         End With
+        ' Only a saved vendor closes the form; a declined or failed save leaves it open to correct.
+        Close()
     End Sub
 
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
-        ' Close runs even when the user declines or the save fails, so the form shuts either way.
         SaveAction()
-        Close()
     End Sub
 
     Private Sub btnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExit.Click

@@ -123,6 +123,8 @@ Namespace Global.System.Data.OleDb
                 Dim Catalog As String = Connection.CatalogFile(Statement.Groups(2).Value.Replace("]]", "]"))
                 Dim BackupFile As String = Statement.Groups(3).Value.Replace("''", "'").Replace("\", "/")
                 If Statement.Groups(1).Value.ToLower = "restore" Then
+                    ' As on the server, a file that is not a backup is refused.
+                    If Not File.ReadAllText(BackupFile).StartsWith("SQLite format 3") Then Throw New IOException("The file is not a database backup: " & BackupFile)
                     File.Copy(BackupFile, Catalog, True)
                 Else
                     ' The backup is a consistent copy of the catalog's database, written anew.
@@ -143,7 +145,8 @@ Namespace Global.System.Data.OleDb
             Sql = Regex.Replace(Sql, "\bGetDate\(\)", "datetime('now','localtime')", RegexOptions.IgnoreCase)
             Sql = Regex.Replace(Sql, "@@IDENTITY", "NULLIF(last_insert_rowid(), 0)", RegexOptions.IgnoreCase)
             Sql = Regex.Replace(Sql, "\bint\s+IDENTITY\s*\(\s*1\s*,\s*1\s*\)\s+PRIMARY\s+KEY", "INTEGER PRIMARY KEY AUTOINCREMENT", RegexOptions.IgnoreCase)
-            Sql = Regex.Replace(Sql, "\bmaster\.dbo\.sysprocesses\b", "(SELECT 0 AS spid, '' AS loginame WHERE 0)", RegexOptions.IgnoreCase)
+            Sql = Regex.Replace(Sql, "\bmaster\.dbo\.sysprocesses\b", "(SELECT 0 AS spid, 0 AS dbid WHERE 0)", RegexOptions.IgnoreCase)
+            Sql = Regex.Replace(Sql, "\bdb_id\s*\(\s*'(?:[^']|'')*'\s*\)", "0", RegexOptions.IgnoreCase)
 
             Dim Cmd As New SqliteCommand(Sql, Connection.Sqlite)
             For Each Parameter As OleDbParameter In Parameters.Items

@@ -69,6 +69,10 @@ Public Class DataTests
         Dim Fetched As New cStockMaster
         Assert.True(Fetched.FetchById(NewId))
         Assert.Equal(Bytes, Fetched.StockPic)
+        ' A stock without a picture, fetched next, shows none.
+        Assert.True(New cStockMaster With {.StockCode = "PIC2", .StockDesc = "Without"}.InsertRecord(NewId))
+        Assert.True(Fetched.FetchById(NewId))
+        Assert.Null(Fetched.StockPic)
     End Sub
 
     <Fact>

@@ -35,6 +35,8 @@ Public Class MasterTests
     ''' <summary>Two records added, one edited, a search by each field, one deleted, on a group-like master form.</summary>
     Private Sub GroupMasterRoundTrip(ByVal F As Form, ByVal Table As String)
         AddRecord(F, Table, "G1", "Group One")
+        ' The record just added is listed at once.
+        Assert.Equal({"G1"}, Column(Find(Of DataGridView)(F, "DGV"), 0))
         AddRecord(F, Table, "G2", "Group Two")
         Assert.Equal({"G1"}, Search(F, 0, "G1"))
         Assert.Equal({"G2"}, Search(F, 1, "two"))
@@ -135,6 +137,18 @@ Public Class MasterTests
         Assert.Equal({"V1", "V2"}, Column(F.DGV, "VendorCode"))
         Assert.Equal("LOCAL", Scalar("Select VendorGroup From VendorMaster Where VendorCode = 'V2'"))
 
+        ' A code already taken is refused, and the entry stays open to be corrected.
+        Dim StaysOpen As Boolean
+        UI.OnForm(Of frmVendorMasterEntry)(Sub(E)
+                                               E.VendorCode.Text = "V1"
+                                               E.VendorDesc.Text = "Again"
+                                               E.btnSave.PerformClick()
+                                               StaysOpen = E.Visible
+                                               E.btnExit.PerformClick()
+                                           End Sub)
+        F.btnAdd.PerformClick()
+        Assert.True(StaysOpen)
+
         ClickRow(F.DGV, 0)
         UI.OnForm(Of frmVendorMasterEntry)(Sub(E)
                                                Assert.Equal("Ipoh", E.VendorCity.Text)
@@ -156,7 +170,7 @@ Public Class MasterTests
 
         F.btnDelete.PerformClick()
         Assert.Equal({"V1"}, Column(F.DGV, "VendorCode"))
-        Assert.Equal({"Save it?", "Save it?", "Update it?", "Delete V2 ?"}, UI.Alerts)
+        Assert.Equal({"Save it?", "Save it?", "Save it?", "Stock Code Duplicated!", "Add Vendor Failed", "Update it?", "Delete V2 ?"}, UI.Alerts)
         F.Close()
     End Sub
 End Class

@@ -60,6 +60,9 @@ Public Class StockTests
         Assert.True(Shown)
         Assert.Equal("Claw hammer", Scalar("Select StockDesc From StockMaster Where StockCode = 'S1'"))
         Assert.Equal("V2", Scalar("Select group_concat(StockVendorVendorCode) From StockVendor Where StockVendorStockCode = 'S1'"))
+        Dim Link As New cStockVendor
+        Assert.True(Link.FetchByCode("S1"))
+        Assert.Equal(Scalar("Select StockVendorId From StockVendor Where StockVendorStockCode = 'S1'"), Link.StockVendorId)
         Assert.Equal("PCS", Scalar("Select group_concat(StockUOMCode) From StockUOM Where StockUOMStockCode = 'S1'"))
         Assert.Equal(IO.File.ReadAllBytes(Picture), CType(GetDataTable("Select StockImage From StockMaster Where StockCode = 'S1'").Rows(0)(0), Byte()))
 
