@@ -123,8 +123,12 @@ Namespace Global.System.Data.OleDb
                 Dim Catalog As String = Connection.CatalogFile(Statement.Groups(2).Value.Replace("]]", "]"))
                 Dim BackupFile As String = Statement.Groups(3).Value.Replace("''", "'").Replace("\", "/")
                 If Statement.Groups(1).Value.ToLower = "restore" Then
-                    ' As on the server, a file that is not a backup is refused.
-                    If Not File.ReadAllText(BackupFile).StartsWith("SQLite format 3") Then Throw New IOException("The file is not a database backup: " & BackupFile)
+                    ' As on the server, a file that is not a backup is refused: only its header is read.
+                    Dim Header(15) As Byte
+                    Using Stream As FileStream = File.OpenRead(BackupFile)
+                        Stream.Read(Header, 0, Header.Length)
+                    End Using
+                    If Text.Encoding.ASCII.GetString(Header) <> "SQLite format 3" & ChrW(0) Then Throw New IOException("The file is not a database backup: " & BackupFile)
                     File.Copy(BackupFile, Catalog, True)
                 Else
                     ' The backup is a consistent copy of the catalog's database, written anew.
