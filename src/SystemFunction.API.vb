@@ -2,7 +2,7 @@ Imports System.IO.StreamReader
 Imports System.IO.StreamWriter
 
 ''' <summary>
-''' This is the same module as the Partial Module SystemFunction in DBService.vb.
+''' This is the same module as the Partial Module SystemFunction in SystemFunction.vb.
 ''' </summary>
 Module SystemFunction
     '///////////////////////////
