@@ -28,9 +28,9 @@ Partial Class MDI
         Me.BackupToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ExitToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.MasterMenu = New System.Windows.Forms.ToolStripMenuItem()
-        Me.StockMasterToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.StockCategoryToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.StockGroupToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.StockCategoryToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.StockMasterToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator1 = New System.Windows.Forms.ToolStripSeparator()
         Me.VendorGroupToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.VendorMasterToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
@@ -96,17 +96,17 @@ Partial Class MDI
         '
         'MasterMenu
         '
-        Me.MasterMenu.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.StockMasterToolStripMenuItem, Me.StockCategoryToolStripMenuItem, Me.StockGroupToolStripMenuItem, Me.ToolStripSeparator1, Me.VendorGroupToolStripMenuItem, Me.VendorMasterToolStripMenuItem, Me.ToolStripSeparator2, Me.UserMasterToolStripMenuItem})
+        Me.MasterMenu.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.StockGroupToolStripMenuItem, Me.StockCategoryToolStripMenuItem, Me.StockMasterToolStripMenuItem, Me.ToolStripSeparator1, Me.VendorGroupToolStripMenuItem, Me.VendorMasterToolStripMenuItem, Me.ToolStripSeparator2, Me.UserMasterToolStripMenuItem})
         Me.MasterMenu.Name = "MasterMenu"
         Me.MasterMenu.Size = New System.Drawing.Size(55, 20)
         Me.MasterMenu.Text = "&Master"
         '
-        'StockMasterToolStripMenuItem
+        'StockGroupToolStripMenuItem
         '
-        Me.StockMasterToolStripMenuItem.Image = CType(resources.GetObject("StockMasterToolStripMenuItem.Image"), System.Drawing.Image)
-        Me.StockMasterToolStripMenuItem.Name = "StockMasterToolStripMenuItem"
-        Me.StockMasterToolStripMenuItem.Size = New System.Drawing.Size(154, 22)
-        Me.StockMasterToolStripMenuItem.Text = "Stock &Group"
+        Me.StockGroupToolStripMenuItem.Image = CType(resources.GetObject("StockGroupToolStripMenuItem.Image"), System.Drawing.Image)
+        Me.StockGroupToolStripMenuItem.Name = "StockGroupToolStripMenuItem"
+        Me.StockGroupToolStripMenuItem.Size = New System.Drawing.Size(154, 22)
+        Me.StockGroupToolStripMenuItem.Text = "Stock &Group"
         '
         'StockCategoryToolStripMenuItem
         '
@@ -115,12 +115,12 @@ Partial Class MDI
         Me.StockCategoryToolStripMenuItem.Size = New System.Drawing.Size(154, 22)
         Me.StockCategoryToolStripMenuItem.Text = "Stock &Category"
         '
-        'StockGroupToolStripMenuItem
+        'StockMasterToolStripMenuItem
         '
-        Me.StockGroupToolStripMenuItem.Image = CType(resources.GetObject("StockGroupToolStripMenuItem.Image"), System.Drawing.Image)
-        Me.StockGroupToolStripMenuItem.Name = "StockGroupToolStripMenuItem"
-        Me.StockGroupToolStripMenuItem.Size = New System.Drawing.Size(154, 22)
-        Me.StockGroupToolStripMenuItem.Text = "&Stock Master"
+        Me.StockMasterToolStripMenuItem.Image = CType(resources.GetObject("StockMasterToolStripMenuItem.Image"), System.Drawing.Image)
+        Me.StockMasterToolStripMenuItem.Name = "StockMasterToolStripMenuItem"
+        Me.StockMasterToolStripMenuItem.Size = New System.Drawing.Size(154, 22)
+        Me.StockMasterToolStripMenuItem.Text = "&Stock Master"
         '
         'ToolStripSeparator1
         '
@@ -232,9 +232,9 @@ Partial Class MDI
     Friend WithEvents MenuStrip As System.Windows.Forms.MenuStrip
     Friend WithEvents ExitToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents MasterMenu As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents StockMasterToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents StockCategoryToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents StockGroupToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents StockCategoryToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents StockMasterToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents VendorGroupToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents VendorMasterToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem

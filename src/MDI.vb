@@ -52,11 +52,7 @@ Public Class MDI
     End Sub
     Private Sub MDI_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
     End Sub
-    ''' <summary>
-    ''' The field named StockGroup carries the caption "Stock Master", so this handler opens the
-    ''' stock master enquiry to match what the user clicked.
-    ''' </summary>
-    Private Sub StockGroupToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StockGroupToolStripMenuItem.Click
+    Private Sub StockMasterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StockMasterToolStripMenuItem.Click
         ' ShowDialog blocks until the form closes and does not make it an MDI child, so these
         ' forms never appear in MdiChildren or in the window layouts. A closed dialog is only
         ' hidden, so each is disposed after use.
@@ -67,17 +63,13 @@ Public Class MDI
         End With
         frmStockMasterEnquiry = Nothing
     End Sub
-    ''' <summary>
-    ''' Likewise the StockMaster field carries the caption "Stock Group", and this handler opens the
-    ''' stock group form.
-    ''' </summary>
-    Private Sub StockMasterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StockMasterToolStripMenuItem.Click
-        Dim frmStockMaster As New frmStockGroup
-        With frmStockMaster
+    Private Sub StockGroupToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StockGroupToolStripMenuItem.Click
+        Dim frmStockGroup As New frmStockGroup
+        With frmStockGroup
             .ShowDialog()
             .Dispose()
         End With
-        frmStockMaster = Nothing
+        frmStockGroup = Nothing
     End Sub
     Private Sub StockCategoryToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StockCategoryToolStripMenuItem.Click
         Dim frmStockCategory As New frmStockCategory
