@@ -8,7 +8,7 @@ Public Class frmAlert
     Public ReturnValue As Boolean
     Public Type As String
 
-    Private Sub frmMsg_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmAlert_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Label1.Text = tmpStr
 

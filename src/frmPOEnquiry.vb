@@ -39,7 +39,7 @@ Public Class frmPOEnquiry
         End With
     End Sub
 
-    Private Sub frmStockMasterEnquiry_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmPOEnquiry_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         SetDataGridView()
         ' Columns must exist before SearchAction sets DataSource, otherwise the grid is bound with
         ' no mapped columns.
@@ -92,7 +92,7 @@ Public Class frmPOEnquiry
     ''' <summary>
     ''' Any double-click, header included, edits the currently selected row.
     ''' </summary>
-    Private Sub DGV_CellContentClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGV.CellDoubleClick
+    Private Sub DGV_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGV.CellDoubleClick
         EditAction()
     End Sub
 

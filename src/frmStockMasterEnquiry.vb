@@ -112,10 +112,7 @@ Public Class frmStockMasterEnquiry
         End With
     End Sub
 
-    ''' <summary>
-    ''' This runs on a double-click, not on a content click.
-    ''' </summary>
-    Private Sub DGV_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGV.CellDoubleClick
+    Private Sub DGV_CellDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGV.CellDoubleClick
         EditAction()
     End Sub
 

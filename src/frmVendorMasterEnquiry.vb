@@ -85,10 +85,7 @@ Public Class frmVendorMasterEnquiry
             .Rows.Clear()
         End With
     End Sub
-    ''' <summary>
-    ''' Wired to CellDoubleClick despite its name, so double-clicking a row opens it for editing.
-    ''' </summary>
-    Private Sub DGV_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGV.CellDoubleClick
+    Private Sub DGV_CellDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGV.CellDoubleClick
         EditAction()
     End Sub
     Private Sub btnSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSearch.Click
