@@ -165,7 +165,7 @@ Partial Module SystemFunction
             ' the parts.
             InDate = CDate(strDate)
             Dim strSQL As String
-            Dim strErrMsg As String
+            Dim strNewId As String
             Dim RunningType As Integer
             Dim strRunningFormat As String
 
@@ -205,13 +205,12 @@ Partial Module SystemFunction
                     DR.Close()
                     '//// Renew Running No already
                     strSQL = "Update RunningTable Set RunningLastNo = RunningLastNo + 1 , RunningLastUpdateDate = GetDate() Where RunningID  = '" + RpStr(RunningId) + "'"
-                    strErrMsg = ""
-                    ' ExecuteSQL puts the @@IDENTITY value into strErrMsg, not error text.
-                    Call ExecuteSQL(strSQL, strErrMsg)
+                    strNewId = ""
+                    Call ExecuteSQL(strSQL, strNewId)
                 Else    '//No Running ,Insert One
                     strSQL = "Insert Into RunningTable(RunningType,RunningLastNo, RunningLastUpdateDate,RunningDay,RunningMonth,RunningYear)values('" + RpStr(strType) + "',1, GetDate(),'" + m_Day + "','" + m_Month + "','" + m_Year + "')"
-                    strErrMsg = ""
-                    Call ExecuteSQL(strSQL, strErrMsg)
+                    strNewId = ""
+                    Call ExecuteSQL(strSQL, strNewId)
                     ' The new period row is stored with 1, so the next call returns 2.
                     RunId = 1
                 End If
@@ -226,8 +225,8 @@ Partial Module SystemFunction
                     DR.Close()
                     '//// Renew Running No already
                     strSQL = "Update RunningTable Set RunningLastNo = RunningLastNo + 1 , RunningLastUpdateDate = GetDate() Where RunningID  = '" + RpStr(RunningId) + "'"
-                    strErrMsg = ""
-                    Call ExecuteSQL(strSQL, strErrMsg)
+                    strNewId = ""
+                    Call ExecuteSQL(strSQL, strNewId)
                     '//No Running ,Insert One
                 Else
                     ' Nothing is inserted here, so the caller gets "-1".

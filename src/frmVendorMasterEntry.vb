@@ -60,7 +60,7 @@ Public Class frmVendorMasterEntry
             If Alert("Update it?", 2) = False Then Exit Sub
         End If
 
-        Dim sccode As String = ""
+        Dim strNewId As String = ""
 
         With pVendor
             'Get Info
@@ -86,13 +86,13 @@ Public Class frmVendorMasterEntry
 
             ' Only "add" inserts; any other state updates the record keyed by VendorID.Text.
             If strState = "add" Then
-                If Not .InsertRecord(sccode) Then
+                If Not .InsertRecord(strNewId) Then
                     Alert("Add Vendor Failed", "1")
                     Exit Sub
                 Else
-                    ' The hidden VendorID field takes whatever InsertRecord leaves in sccode,
+                    ' The hidden VendorID field takes whatever InsertRecord leaves in strNewId,
                     ' which starts empty.
-                    VendorID.Text = sccode
+                    VendorID.Text = strNewId
                 End If
             Else
                 If Not .UpdateRecord(VendorID.Text) Then
