@@ -87,7 +87,6 @@ Public Class cStockMaster
         Dim da As System.IO.FileStream
         Dim dr As System.IO.BinaryReader
         Dim fildat As Byte()
-        Dim lngFLen As String
 
         InsertRecord = False
         If RecordIsValid("add") = False Then Exit Function
@@ -155,7 +154,6 @@ Public Class cStockMaster
                 dr = New System.IO.BinaryReader(da)
                 ReDim fildat(da.Length - 1)
                 dr.Read(fildat, 0, da.Length)
-                lngFLen = CInt(da.Length)
                 da.Close()
                 UpdateImage(fildat)
             End If
@@ -184,7 +182,6 @@ Public Class cStockMaster
         Dim da As System.IO.FileStream
         Dim dr As System.IO.BinaryReader
         Dim fildat As Byte()
-        Dim lngFLen As String
 
         UpdateRecord = False
         If RecordIsValid("edit") = False Then Exit Function
@@ -221,7 +218,6 @@ Public Class cStockMaster
                 dr = New System.IO.BinaryReader(da)
                 ReDim fildat(da.Length - 1)
                 dr.Read(fildat, 0, da.Length)
-                lngFLen = CInt(da.Length)
                 da.Close()
                 UpdateImage(fildat)
             Catch ex As Exception

@@ -165,7 +165,6 @@ Public Class frmStockGroup
 
     Private Sub SaveAction()
         Dim strNewId As String
-        Dim pEntity As cStockGroup
 
         If strState = "add" Then
             If Alert("Save it?", 2) = False Then Exit Sub
@@ -175,8 +174,7 @@ Public Class frmStockGroup
 
         strNewId = ""
 
-        pEntity = pStockGroup
-        With pEntity
+        With pStockGroup
             .StockGroupId = StockGroupID.Text
             .StockGroupCode = StockGroupCode.Text
             .StockGroupDesc = StockGroupDesc.Text
@@ -378,10 +376,8 @@ Public Class frmStockGroup
     End Sub
 
     Private Sub NumericOnlyKeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs)
-        Dim strCheck As Char
 
         Dim txtControl As TextBox = DirectCast(sender, TextBox)
-        strCheck = e.KeyChar
 
         If IsNumeric(e.KeyChar) And e.KeyChar <> "-" Then
             'Do not allow user to key an invalid number

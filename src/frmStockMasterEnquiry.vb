@@ -201,8 +201,7 @@ Public Class frmStockMasterEnquiry
         ' Doubling each single quote keeps the stock code inside the SQL literal, so O'Neil is
         ' sent as 'O''Neil'. Supplier links are matched by stock code, not by StockID.
         strSQLVendor = "Delete From StockVendor Where StockVendorStockCode = '" & Replace(Convert.ToString(DGV.SelectedRows(0).Cells("StockCode").Value), "'", "''") & "'"
-        Dim ErrorMsg As String = ""
-        DataHandler.ExecuteSQL(strSQLVendor, ErrorMsg)
+        DataHandler.ExecuteSQL(strSQLVendor, "")
 
         ' The reload has to come last, because it replaces the grid rows and the vendor delete
         ' above still reads the code from the selected row.
