@@ -204,8 +204,8 @@ Public Class frmStockCategory
     End Sub
     Private Sub SetDataGridView()
         With DGV
-            .DefaultCellStyle.WrapMode = DataGridViewTriState.[True]
-            .RowsDefaultCellStyle.WrapMode = DataGridViewTriState.[True]
+            .DefaultCellStyle.WrapMode = DataGridViewTriState.True
+            .RowsDefaultCellStyle.WrapMode = DataGridViewTriState.True
             .MultiSelect = False
             .SelectionMode = DataGridViewSelectionMode.FullRowSelect
             .ColumnHeadersDefaultCellStyle.Font = New System.Drawing.Font("Tahoma", 8, FontStyle.Regular)

@@ -94,8 +94,8 @@ Public Class frmStockMasterEnquiry
 
     Private Sub SetDataGridView()
         With DGV
-            .DefaultCellStyle.WrapMode = DataGridViewTriState.[True]
-            .RowsDefaultCellStyle.WrapMode = DataGridViewTriState.[True]
+            .DefaultCellStyle.WrapMode = DataGridViewTriState.True
+            .RowsDefaultCellStyle.WrapMode = DataGridViewTriState.True
             .MultiSelect = False
             .SelectionMode = DataGridViewSelectionMode.FullRowSelect
             .ColumnHeadersDefaultCellStyle.Font = New Font("Tahoma", 8, FontStyle.Regular)

@@ -159,7 +159,7 @@ Public Class frmVendorMasterEnquiry
         If Me.DGV.SelectedRows.Count < 1 Then Exit Sub
 
         ' Deletion goes ahead only when Alert returns True.
-        If Not SystemFunction.Alert(CStr("Delete " & Me.DGV.SelectedRows(0).Cells("VendorCode").Value & " ?"), "2") Then Exit Sub
+        If Not SystemFunction.Alert("Delete " & Me.DGV.SelectedRows(0).Cells("VendorCode").Value & " ?", "2") Then Exit Sub
 
         With New cVendorMaster
             If .DeleteRecord(CStr(Me.DGV.SelectedRows(0).Cells("ID").Value)) = False Then
