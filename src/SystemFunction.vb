@@ -259,7 +259,6 @@ Partial Module SystemFunction
         'export function
         '////////////
         Public Function WriteText(ByVal strData As String, ByVal FullPath As String, Optional ByVal ErrInfo As String = "") As Boolean
-            Dim FilePath As String = ""
             ' ErrInfo is ByVal, so only the False result reaches the caller. StreamWriter replaces
             ' any existing file.
             WriteText = False

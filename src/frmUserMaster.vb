@@ -172,7 +172,6 @@ Public Class frmUserMaster
             If Not (Alert("Update it?", 2)) Then Exit Sub
         End If
 
-        Dim strNewCode As String = ""
         With pUserMaster
             .UserId = UserID.Text
             .UserCode = UserCode.Text
