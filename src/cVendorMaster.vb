@@ -64,7 +64,7 @@ Public Class cVendorMaster
     Function RecordIsValid(ByVal strState As String) As Boolean
 
         'Check required value.
-        Dim strResult As Boolean = False
+        Dim blnResult As Boolean = False
 
         If Trim(VendorCode) = "" Then
             Alert("Stock Code can't be blank!", "1")
@@ -79,10 +79,10 @@ Public Class cVendorMaster
                     Exit Function
                 End If
             End If
-            strResult = True
+            blnResult = True
         End If
 
-        Return strResult
+        Return blnResult
     End Function
 
     ''' <summary>
