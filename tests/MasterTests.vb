@@ -5,10 +5,6 @@ Public Class MasterTests
         MyBase.New(Db)
     End Sub
 
-    Private Shared Function Find(Of T As Control)(ByVal F As Form, ByVal Name As String) As T
-        Return CType(F.Controls.Find(Name, True)(0), T)
-    End Function
-
     Private Shared Sub Click(ByVal F As Form, ByVal Name As String)
         Find(Of Button)(F, Name).PerformClick()
     End Sub
@@ -159,12 +155,7 @@ Public Class MasterTests
         Assert.Equal("First vendor", Scalar("Select VendorDesc From VendorMaster Where VendorCode = 'V1'"))
 
         For Each Field As Object() In {New Object() {0, "2", "V2"}, New Object() {1, "first", "V1"}, New Object() {2, "LOC", "V2"}}
-            UI.OnForm(Of frmVendorMasterSearch)(Sub(S)
-                                                    S.SearchCombo1.SelectedIndex = Field(0)
-                                                    S.SearchText1.Text = Field(1)
-                                                    S.btnSearch.PerformClick()
-                                                End Sub)
-            F.btnSearch.PerformClick()
+            SearchThrough(Of frmVendorMasterSearch)(F.btnSearch, Field(0), Field(1))
             Assert.Equal({Field(2)}, Column(F.DGV, "VendorCode"))
         Next
 

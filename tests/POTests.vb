@@ -60,12 +60,7 @@ Public Class POTests
         Assert.Equal("3", Scalar("Select Count(*) From PODetail"))
 
         For Each Field As Object() In {New Object() {0, "002", "000002"}, New Object() {1, "V1", "000001"}, New Object() {2, "CLOSED", "000001"}, New Object() {0, "", "000001,000002"}}
-            UI.OnForm(Of frmStockMasterSearch)(Sub(S)
-                                                   S.SearchCombo1.SelectedIndex = Field(0)
-                                                   S.SearchText1.Text = Field(1)
-                                                   S.btnSearch.PerformClick()
-                                               End Sub)
-            F.btnSearch.PerformClick()
+            SearchThrough(Of frmStockMasterSearch)(F.btnSearch, Field(0), Field(1))
             Assert.Equal(Field(2), String.Join(",", Column(F.DGV, "POHNo")))
         Next
 

@@ -67,12 +67,7 @@ Public Class StockTests
         Assert.Equal(IO.File.ReadAllBytes(Picture), CType(GetDataTable("Select StockImage From StockMaster Where StockCode = 'S1'").Rows(0)(0), Byte()))
 
         For Each Field As Object() In {New Object() {0, "S1"}, New Object() {1, "claw"}, New Object() {2, "HW"}, New Object() {3, "TOOL"}, New Object() {4, "11"}}
-            UI.OnForm(Of frmStockMasterSearch)(Sub(S)
-                                                   S.SearchCombo1.SelectedIndex = Field(0)
-                                                   S.SearchText1.Text = Field(1)
-                                                   S.btnSearch.PerformClick()
-                                               End Sub)
-            F.btnSearch.PerformClick()
+            SearchThrough(Of frmStockMasterSearch)(F.btnSearch, Field(0), Field(1))
             Assert.Equal({"S1"}, Column(F.DGV, "StockCode"))
         Next
 

@@ -44,6 +44,20 @@ Public MustInherit Class OnCatalog
         Return Table.Rows(0)(0) & ""
     End Function
 
+    Protected Shared Function Find(Of T As Control)(ByVal F As Form, ByVal Name As String) As T
+        Return CType(F.Controls.Find(Name, True)(0), T)
+    End Function
+
+    ''' <summary>A search as a user runs it from an enquiry: its Search button, then a field and a keyword on the search form that opens.</summary>
+    Protected Shared Sub SearchThrough(Of T As Form)(ByVal Enquiry As Button, ByVal Field As Integer, ByVal Keyword As String)
+        UI.OnForm(Of T)(Sub(S)
+                            Find(Of ComboBox)(S, "SearchCombo1").SelectedIndex = Field
+                            Find(Of TextBox)(S, "SearchText1").Text = Keyword
+                            Find(Of Button)(S, "btnSearch").PerformClick()
+                        End Sub)
+        Enquiry.PerformClick()
+    End Sub
+
     Protected Shared Sub ClickRow(ByVal Grid As DataGridView, ByVal Index As Integer)
         ' As a click on the row: it becomes the current one, then CellClick.
         Grid.CurrentCell = Grid.Rows(Index).Cells(Grid.Columns.Cast(Of DataGridViewColumn).First(Function(C) C.Visible).Index)
